@@ -23,7 +23,7 @@ Public Class SimAdapterClientControl
         Send("CONNECT " & Password)
         Dim reader As New Thread(AddressOf Receive)
         reader.IsBackground = True
-        reader.Start(client)
+        reader.Start()
     End Sub
 
     Public Sub Disconnect()
@@ -38,11 +38,11 @@ Public Class SimAdapterClientControl
 
     ' Reads datagrams until Disconnect closes the socket. A datagram may hold several samples, one
     ' a line.
-    Private Sub Receive(ByVal socket As Object)
+    Private Sub Receive()
         Dim sender As IPEndPoint = Nothing
         Try
             Do
-                Dim text = Encoding.ASCII.GetString(CType(socket, UdpClient).Receive(sender))
+                Dim text = Encoding.ASCII.GetString(client.Receive(sender))
                 For Each line In text.Split({vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries)
                     Dim e As New ReceivingDataEventArgs(line)
                     BeginInvoke(New Action(Sub() RaiseEvent ReceivingData(Me, e)))
