@@ -63,6 +63,18 @@ Public Class Form1Tests
         Return GetType(Form1).GetField("comport", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form)
     End Function
 
+    ' Label17 shows the given text, and the given port is open.
+    Private Sub AssertPort(ByVal shown As String, ByVal portName As String)
+        Assert.Equal(shown, Control("Label17").Text)
+        Assert.True(Port.IsOpen)
+        Assert.Equal(portName, Port.PortName)
+    End Sub
+
+    ' Max rpm, rpm, pit and speed limiter as shown.
+    Private Function Telemetry() As String()
+        Return {Control("Label2").Text, Control("Label3").Text, Control("Label4").Text, Control("Label5").Text}
+    End Function
+
     <Fact>
     Public Sub StartRestoresSettingsOpensThePortAndConnects()
         Dim connect = Start("MAXRPM=7500", "MAXRPM2=", "REDLSH1=0", "REDLSH2=1", "REDLPIT=1", "REDLSPE=0",
@@ -78,18 +90,16 @@ Public Class Form1Tests
         Assert.Equal("", Control("TextBox2").Text)
         Dim checkedBoxes = From box In form.Controls.OfType(Of CheckBox)() Where box.Checked Select box.Name Order By Name
         Assert.Equal({"CheckBox2", "CheckBox3", "CheckBox6", "CheckBox8"}, checkedBoxes)
-        Assert.Equal("/dev/ttyUSB0", Control("Label17").Text)
-        Assert.True(Port.IsOpen)
-        Assert.Equal("/dev/ttyUSB0", Port.PortName)
+        AssertPort("/dev/ttyUSB0", "/dev/ttyUSB0")
     End Sub
 
     <Fact>
     Public Sub TelemetryShowsMaxRpmRpmPitAndLimiter()
         Start()
         Send("RPM=7600 MaxRPM=8000 Pit=1 SpeedLimiter=1")
-        Assert.Equal({"8000", "7600", "Pits", " ON"}, {Control("Label2").Text, Control("Label3").Text, Control("Label4").Text, Control("Label5").Text})
+        Assert.Equal({"8000", "7600", "Pits", " ON"}, Telemetry())
         Send("RPM=10 MaxRPM=8000")
-        Assert.Equal({"8000", "10", "-", "OFF"}, {Control("Label2").Text, Control("Label3").Text, Control("Label4").Text, Control("Label5").Text})
+        Assert.Equal({"8000", "10", "-", "OFF"}, Telemetry())
     End Sub
 
     ' LED 1 (RTS) shows shift 1 and the limiter, LED 2 (DTR) shift 2 and pit; shift 1 is set at
@@ -118,14 +128,10 @@ Public Class Form1Tests
         Start()
         Dim list = CType(Control("ListBox1"), ListBox)
         list.SelectedItem = "/dev/ttyUSB1"
-        Assert.Equal("/dev/ttyUSB1", Control("Label17").Text)
-        Assert.True(Port.IsOpen)
-        Assert.Equal("/dev/ttyUSB1", Port.PortName)
+        AssertPort("/dev/ttyUSB1", "/dev/ttyUSB1")
 
         list.SelectedIndex = 0
-        Assert.Equal("", Control("Label17").Text)
-        Assert.True(Port.IsOpen)
-        Assert.Equal("/dev/ttyUSB1", Port.PortName)
+        AssertPort("", "/dev/ttyUSB1")
     End Sub
 
     <Fact>
