@@ -222,7 +222,11 @@ Public Class Form1
                 COMSELE = ListBox1.Items(1)
             End If
             comport.PortName = COMSELE
-            comport.Open()
+            ' Open throws for a port that is busy or gone; the check below then reports it.
+            Try
+                comport.Open()
+            Catch
+            End Try
             If comport.IsOpen Then
             Else
                 comport.Close()
@@ -287,7 +291,14 @@ Public Class Form1
         If COMSELE <> "" Then
             comport.PortName = COMSELE
         End If
-        comport.Open()
+        Try
+            comport.Open()
+        Catch
+            msg = "COMPORT BUSY !"
+            style = MsgBoxStyle.OkOnly
+            title = "COMERROR"
+            response = MsgBox(msg, style, title)
+        End Try
 
     End Sub
 

@@ -134,6 +134,27 @@ Public Class Form1Tests
         AssertPort("", "/dev/ttyUSB1")
     End Sub
 
+    ' A port that is gone is reported at start and when picked again, and the form runs on.
+    <Fact>
+    Public Sub MissingPortIsReported()
+        Dim reports = 0
+        Dim closer As New System.Windows.Forms.Timer With {.Interval = 50, .Enabled = True}
+        AddHandler closer.Tick, Sub()
+                                    For Each box In Application.OpenForms.OfType(Of Form).Where(Function(f) f.Text = "COMERROR").ToList()
+                                        reports += 1
+                                        box.Close()
+                                    Next
+                                End Sub
+        Assert.Equal("CONNECT " & vbLf, Start("COMPORT=/dev/ttyUSB9"))
+        Assert.Equal(1, reports)
+        Assert.False(Port.IsOpen)
+
+        CType(Control("ListBox1"), ListBox).SelectedIndex = 0
+        Assert.Equal(2, reports)
+        Assert.False(Port.IsOpen)
+        closer.Dispose()
+    End Sub
+
     <Fact>
     Public Sub ClosingSavesSettingsAndDisconnects()
         Start("MAXRPM=7500", "MAXRPM2=", "BLULSPE=0")
