@@ -238,8 +238,7 @@ Public Class Form1
 
         End If
 
-        Dim ServerIP As New System.Net.IPAddress(New Byte() {127, 0, 0, 1})
-        SimAdapterClientControl1.ServerIP = ServerIP
+        SimAdapterClientControl1.ServerIP = System.Net.IPAddress.Loopback
         SimAdapterClientControl1.ServerPort = 9090
         SimAdapterClientControl1.ClientPort = 9092
         SimAdapterClientControl1.Connect()
