@@ -121,7 +121,7 @@ Public Class Form1
             End If
         End If
 
-        Label2.Text = Val(MAXRPMT)
+        Label2.Text = MAXRPMT
 
         If Pitlimit = True Then
             Label4.Text = "Pits"
